@@ -235,6 +235,8 @@ Partial Public Class Form1
                 ' Control lines are switched before the data is sent, so the device sees the new
                 ' line states first.
                 ButtonSend_Click(Nothing, Nothing)
+                ' The caption belongs to this click only, so later sends are logged without it.
+                ButtonCaption = ""
 
             Else
                 MsgBox("You cannot use this function because no Port Com has been detected on this PC." & RetourLigne & _

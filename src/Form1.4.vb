@@ -619,6 +619,8 @@ Partial Public Class Form1
                 ChaineData = ByteToDec(ChaineByte)
             ElseIf RadioButtonHexTX.Checked Then
                 ChaineData = ByteToHex(ChaineByte)
+            ElseIf RadioButtonAsciiTX.Checked Then
+                ChaineData = ChaineHexToAscii(ChaineByte)
             End If
 
             TypeMessage = ButtonCaption & "Data sent : "
@@ -652,6 +654,33 @@ Partial Public Class Form1
 
         Next iRepeat
         TimerSend.Enabled = False
+
+    End Sub
+
+    ''' <summary>
+    ''' One tick of the timer's 100 ms is the tenth of a second in which Delay and Interval count.
+    ''' </summary>
+    Private Sub TimerSend_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerSend.Tick
+
+        TimerSendCount = TimerSendCount + 1
+
+    End Sub
+
+    ''' <summary>
+    ''' Puts out the TXD and RXD lights that a send or a receipt switched on. The timer runs while
+    ''' the port is open.
+    ''' </summary>
+    Private Sub TimerPin_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerPin.Tick
+
+        If TxdOn Then
+            PictureBoxTXD.Image = My.Resources.PinOff
+            TxdOn = False
+        End If
+
+        If RxdOn Then
+            PictureBoxRXD.Image = My.Resources.PinOff
+            RxdOn = False
+        End If
 
     End Sub
 

@@ -38,9 +38,9 @@ Partial Public Class Form1
                     .ReadTimeout = 500 'milliseconds
                     .WriteTimeout = 500 'milliseconds
                     .Handshake = CType([Enum].Parse(GetType(Handshake), ToolStripComboBoxHandshake.Text), Handshake)
-                    ' A threshold of 1 raises DataReceived as soon as a single byte is waiting, so
-                    ' incoming data is shown byte by byte rather than in blocks.
-                    .ReceivedBytesThreshold = 1
+                    ' ReceivedBytesThreshold keeps its default of 1, which raises DataReceived as soon
+                    ' as a single byte is waiting; Mono's setter throws NotImplementedException, so it
+                    ' is not set.
 
                 End With
 
@@ -945,6 +945,29 @@ Partial Public Class Form1
     Private Sub ButtonUS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonUS.Click
         ButtonCaption = ButtonUS.Text & " "
         SendCommand("1F")
+    End Sub
+
+    ''' <summary>
+    ''' Sends the one byte of a control-character button, given as two hex digits, through the
+    ''' transmission and log of the Send button, opening the port first when it is closed.
+    ''' </summary>
+    Private Sub SendCommand(ByVal ChaineHex As String)
+
+        If ToolStripComboBoxPort.Text <> "" Then
+
+            If Not SerialPort.IsOpen Then ButtonOpen_Click(Nothing, Nothing)
+
+            SerialPortTransmission(HexToByte(ChaineHex))
+
+        Else
+
+            MsgBox("You cannot use this function because no Port Com has been detected on this PC." & RetourLigne & "Please install a Port Com on your PC and click the New Session button.")
+
+        End If
+
+        ' The caption belongs to this click only, so later sends are logged without it.
+        ButtonCaption = ""
+
     End Sub
 
 #End Region
