@@ -131,7 +131,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
 
         If SerialPort.IsOpen Then SerialPort.Close()
 
@@ -278,7 +278,7 @@ Partial Public Class Form1
         While LigneSuivante < Lignes.Length
             Dim Hauteur As Single = e.Graphics.MeasureString(Lignes(LigneSuivante), Police, e.MarginBounds.Width).Height
             If Y + Hauteur > e.MarginBounds.Bottom And Y > e.MarginBounds.Top Then Exit While
-            e.Graphics.DrawString(Lignes(LigneSuivante), Police, Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, e.MarginBounds.Width, Hauteur))
+            e.Graphics.DrawString(Lignes(LigneSuivante), Police, Brushes.Black, New RectangleF(e.MarginBounds.Left, Y, e.MarginBounds.Width, e.PageBounds.Bottom - Y))
             Y += Hauteur
             LigneSuivante += 1
         End While

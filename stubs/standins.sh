@@ -20,5 +20,5 @@ grep -q '^FileDevice Yes' /etc/cups/cups-files.conf || echo 'FileDevice Yes' >> 
 grep -q '^PreserveJobFiles Yes' /etc/cups/cupsd.conf || echo 'PreserveJobFiles Yes' >> /etc/cups/cupsd.conf
 pgrep -x cupsd > /dev/null || cupsd
 for i in $(seq 50); do lpstat -r > /dev/null 2>&1 && break; sleep 0.1; done
-lpadmin -p StandIn -E -v file:///dev/null -m raw 2> /dev/null
+lpadmin -p StandIn -E -v file:///dev/null -m drv:///sample.drv/generic.ppd 2> /dev/null
 lpadmin -d StandIn

@@ -28,7 +28,9 @@ Public Class SessionTests
                 ui.WaitForPort(1)
                 ui.Invoke("SerialPort_DataReceived_1", form.SerialPort, Nothing)
                 form.TextBoxDelay.Text = "5"
-                form.TextBoxNotes.Text = "first line" & vbCrLf & "second line"
+                ' Leaving the notes spoils the tags that would end the saved block early.
+                form.TextBoxNotes.Text = "first line" & vbCrLf & "second </notes> line"
+                Ui.Raise(form.TextBoxNotes, "Leave")
                 ui.FileName = file
                 form.EnregistrerToolStripButton.PerformClick()
                 Assert.Equal(file, form.TextBoxBackupFile.Text)
@@ -47,7 +49,7 @@ Public Class SessionTests
                 Assert.True(form.RadioButtonBinRX.Checked)
                 Assert.Equal({"1 2 3", "5"}, {form.TextBoxSend.Text, form.TextBoxDelay.Text})
                 Assert.Equal({"Hi", "Two"}, {form.ButtonU1.Text, form.ButtonU7.Text})
-                Assert.Equal({"first line", "second line"}, form.TextBoxNotes.Lines)
+                Assert.Equal({"first line", "second < /notes > line"}, form.TextBoxNotes.Lines)
                 Assert.Empty(ui.Messages)
 
                 Device.Clear()
@@ -158,7 +160,10 @@ Public Class SessionTests
             End While
             Dim job = IO.File.ReadAllText(jobs().Except(before).Single())
             Assert.StartsWith("%!PS", job)
-            Assert.InRange(Regex.Matches(job, "^%%Page: ", RegexOptions.Multiline).Count, 2, 10)
+            Dim pages = Regex.Matches(job, "^%%Page: (?s:.*?)^showpage", RegexOptions.Multiline).Cast(Of Match)().ToList()
+            Assert.InRange(pages.Count, 2, 10)
+            ' Each page draws the text of its lines.
+            Assert.All(pages, Sub(page) Assert.Contains("]TJ", page.Value))
         End Using
     End Sub
 

@@ -107,6 +107,9 @@ Public Class StartTests
                 End Sub)
             ' A new start reads the settings from their file, not from this process's memory.
             Global.SerialPort.My.MySettings.Default.Reload()
+            Assert.Equal("/dev/ttyACM0", Global.SerialPort.My.MySettings.Default.Port)
+            ' A saved port that is gone gives way to the first one detected.
+            Global.SerialPort.My.MySettings.Default.Port = "/dev/ttyACM9"
             RunProgram(
                 Sub(ui)
                     Assert.Equal("19200", ui.Form.ToolStripComboBoxBauds.Text)
