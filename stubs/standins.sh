@@ -19,6 +19,6 @@ for i in $(seq 50); do [ -e /tmp/serialport-device ] && break; sleep 0.1; done
 grep -q '^FileDevice Yes' /etc/cups/cups-files.conf || echo 'FileDevice Yes' >> /etc/cups/cups-files.conf
 grep -q '^PreserveJobFiles Yes' /etc/cups/cupsd.conf || echo 'PreserveJobFiles Yes' >> /etc/cups/cupsd.conf
 pgrep -x cupsd > /dev/null || cupsd
-for i in $(seq 50); do lpstat -r > /dev/null 2>&1 && break; sleep 0.1; done
+for i in $(seq 100); do lpstat -r 2> /dev/null | grep -q "is running" && break; sleep 0.1; done
 lpadmin -p StandIn -E -v file:///dev/null -m drv:///sample.drv/generic.ppd 2> /dev/null
 lpadmin -d StandIn
