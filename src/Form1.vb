@@ -123,11 +123,7 @@ Partial Public Class Form1
 
         ' The options and the controls of the programming mode show only when asked for.
         GroupBoxOptions.Visible = False
-        ButtonOK.Visible = False
-        TextBoxCaption.Visible = False
-        LabelCaption.Visible = False
-        ComboBoxSignal.Visible = False
-        LabelSignal.Visible = False
+        AfficheModeProgrammation()
 
     End Sub
 
@@ -329,6 +325,15 @@ Partial Public Class Form1
         End If
 
         BoutonChoisi = 0
+        AfficheModeProgrammation()
+
+    End Sub
+
+    ''' <summary>
+    ''' Shows the controls of the programming mode, or those of sending, as ProgrammingCommand says.
+    ''' </summary>
+    Private Sub AfficheModeProgrammation()
+
         ToolStripButtonProgramming.Checked = ProgrammingCommand
         ButtonSend.Visible = Not ProgrammingCommand
         ButtonOK.Visible = ProgrammingCommand

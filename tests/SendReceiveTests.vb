@@ -16,7 +16,7 @@ Public Class SendReceiveTests
             ui.Form.TextBoxSend.Text = typed
             ui.Form.ButtonSend.PerformClick()
             Assert.Equal(New Byte() {&H41, &H42, &HD}, Device.Bytes(3))
-            Assert.EndsWith("Data sent : " & logged.Replace(vbCr, "") & vbLf, ui.Log.Replace(vbCr, ""))
+            Assert.EndsWith("Data sent : " & logged.Replace(vbCr, "") & vbLf, ui.Log)
             Assert.True(Ui.IsOn(ui.Form.PictureBoxTXD))
             Ui.Pump(300)
             Assert.False(Ui.IsOn(ui.Form.PictureBoxTXD))
