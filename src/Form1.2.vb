@@ -299,9 +299,8 @@ Partial Public Class Form1
         Dim Position = InStrRev(RichTextBoxCommunications.Text, "<configuration>", -1, CompareMethod.Binary)
 
         ' InStrRev returns the last occurrence, so when several sessions are stacked in the text
-        ' the most recent configuration wins. Zero means no keyword was found, and a block
-        ' starting at the very first character (Position = 1) is also passed over.
-        If Position > 1 Then
+        ' the most recent configuration wins. Zero means no keyword was found.
+        If Position > 0 Then
 
             ' Keeps everything from the keyword to the end of the text. Example: with 500
             ' characters and Position 101, Right takes 500 - 100 = 400 characters.

@@ -61,7 +61,7 @@ Partial Public Class Form1
         DataGridViewAsciiTable.Rows.Add("^_", "00011111", "37", "31", "1F", "US")
         ' Space is printable but invisible, so its name is written out. Otherwise the name cell
         ' would look empty, like the rows above 7F.
-        DataGridViewAsciiTable.Rows.Add("^'", "00100000", "40", "32", "20", "(space)")
+        DataGridViewAsciiTable.Rows.Add("", "00100000", "40", "32", "20", "(space)")
         ' From 21 hex up to 7E the name column holds the character itself, and the control-key
         ' column is left empty.
         DataGridViewAsciiTable.Rows.Add("", "00100001", "41", "33", "21", "!")

@@ -166,9 +166,9 @@ Partial Public Class Form1
             Dim ValeurDuMot As Integer = 0
 
             'Verification of the first digit
-            If Mid(ArrayOfWord(iWord), 1, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 1, 1) = "1" Then
                 ValeurDuMot += 128
-            ElseIf Mid(ArrayOfWord(iWord), 1, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 1, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -176,10 +176,10 @@ Partial Public Class Form1
             End If
 
             'Verification of the second digit
-            If Mid(ArrayOfWord(iWord), 2, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 2, 1) = "1" Then
                 ValeurDuMot += 64
 
-            ElseIf Mid(ArrayOfWord(iWord), 2, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 2, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -187,9 +187,9 @@ Partial Public Class Form1
             End If
 
             'Verification of the third digit
-            If Mid(ArrayOfWord(iWord), 3, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 3, 1) = "1" Then
                 ValeurDuMot += 32
-            ElseIf Mid(ArrayOfWord(iWord), 3, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 3, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -198,10 +198,10 @@ Partial Public Class Form1
 
 
             'Verification of the fourth digit
-            If Mid(ArrayOfWord(iWord), 4, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 4, 1) = "1" Then
                 ValeurDuMot += 16
 
-            ElseIf Mid(ArrayOfWord(iWord), 4, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 4, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -209,10 +209,10 @@ Partial Public Class Form1
             End If
 
             'Verification of the fifth digit
-            If Mid(ArrayOfWord(iWord), 5, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 5, 1) = "1" Then
                 ValeurDuMot += 8
 
-            ElseIf Mid(ArrayOfWord(iWord), 5, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 5, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -220,10 +220,10 @@ Partial Public Class Form1
             End If
 
             'Verification of the sixth digit
-            If Mid(ArrayOfWord(iWord), 6, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 6, 1) = "1" Then
                 ValeurDuMot += 4
 
-            ElseIf Mid(ArrayOfWord(iWord), 6, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 6, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -231,10 +231,10 @@ Partial Public Class Form1
             End If
 
             'Verification of the seventh digit
-            If Mid(ArrayOfWord(iWord), 7, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 7, 1) = "1" Then
                 ValeurDuMot += 2
 
-            ElseIf Mid(ArrayOfWord(iWord), 7, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 7, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -242,10 +242,10 @@ Partial Public Class Form1
             End If
 
             'Verification of the last digit
-            If Mid(ArrayOfWord(iWord), 8, 1) = 1 Then
+            If Mid(ArrayOfWord(iWord), 8, 1) = "1" Then
                 ValeurDuMot += 1
 
-            ElseIf Mid(ArrayOfWord(iWord), 8, 1) = 0 Then
+            ElseIf Mid(ArrayOfWord(iWord), 8, 1) = "0" Then
 
             Else
                 ChaineValide = False
@@ -290,6 +290,13 @@ Partial Public Class Form1
                     Return Nothing
                 End If
             Next jChar
+
+            ' An empty word (two spaces in a row) or more than three digits after the leading zeros
+            ' cannot be a byte, and would make the conversion below throw.
+            If ArrayOfWord(iWord) = "" Or Len(ArrayOfWord(iWord).TrimStart("0"c)) > 3 Then
+                ChaineValide = False
+                Return Nothing
+            End If
 
             ' The "&O" prefix makes the conversion read the word as octal.
             Dim Valeur_Temp16 As Integer = CType("&O" + (ArrayOfWord(iWord)), Long)
@@ -336,6 +343,13 @@ Partial Public Class Form1
                     Return Nothing
                 End If
             Next jChar
+
+            ' An empty word (two spaces in a row) or more than three digits after the leading zeros
+            ' cannot be a byte, and would make the conversion below throw.
+            If ArrayOfWord(iWord) = "" Or Len(ArrayOfWord(iWord).TrimStart("0"c)) > 3 Then
+                ChaineValide = False
+                Return Nothing
+            End If
 
             Dim Valeur_Temp16 As Integer = CType((ArrayOfWord(iWord)), Long)
             'Is the value between 0 and 255 ?
@@ -517,9 +531,9 @@ Partial Public Class Form1
 
 
         ' Invoke runs DisplayData on the thread that owns the RichTextBox and waits for it to
-        ' finish. The SerialPort events reach this code on a secondary thread. Callers set
-        ' ChaineData, TypeMessage and DataColor just before calling, so those values are read
-        ' before anyone can overwrite them.
+        ' finish. The SerialPort handlers move to that thread before they start, so ChaineData,
+        ' TypeMessage and DataColor, set by callers just before calling, are only ever set and
+        ' read on it.
         Me.RichTextBoxCommunications.Invoke(New EventHandler(AddressOf DisplayData))
 
     End Sub
@@ -686,6 +700,10 @@ Partial Public Class Form1
 
     Private Sub SerialPort_DataReceived_1(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort.DataReceived
 
+        ' The port raises this event on its own thread. The handler runs again on the form's
+        ' thread, which owns the pictures and the shared ChaineData, TypeMessage and DataColor.
+        If Me.InvokeRequired Then Me.Invoke(New SerialDataReceivedEventHandler(AddressOf SerialPort_DataReceived_1), sender, e) : Exit Sub
+
         PictureBoxRXD.Image = My.Resources.PinOn
         RxdOn = True
 
@@ -769,6 +787,9 @@ Partial Public Class Form1
     ''' several lines.
     ''' </summary>
     Private Sub SerialPort_PinChanged(ByVal sender As Object, ByVal e As SerialPinChangedEventArgs) Handles SerialPort.PinChanged
+
+        ' Like DataReceived, this event comes on the port's thread and is handled on the form's.
+        If Me.InvokeRequired Then Me.Invoke(New SerialPinChangedEventHandler(AddressOf SerialPort_PinChanged), sender, e) : Exit Sub
 
         'DSR Holding Check 
         If Me.SerialPort.DsrHolding = True And DsrOn = False Then

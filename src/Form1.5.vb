@@ -154,7 +154,7 @@ Partial Public Class Form1
                 InitialisePins()
 
 
-                SerialPort.DtrEnable = True
+                SerialPort.DtrEnable = False
 
                 PictureBoxDTR.Image = My.Resources.PinOff
 
@@ -168,7 +168,7 @@ Partial Public Class Form1
 
                 AfficheData()
 
-                SerialPort.RtsEnable = True
+                SerialPort.RtsEnable = False
 
                 PictureBoxRTS.Image = My.Resources.PinOff
 
@@ -227,8 +227,10 @@ Partial Public Class Form1
         If ToolStripComboBoxPort.Text <> "" Then
             If Not SerialPort.IsOpen Then
 
-                ' A send with the port closed first opens it with the current toolbar settings.
+                ' A send with the port closed first opens it with the current toolbar settings, and
+                ' stops if it cannot.
                 ButtonOpen_Click(Nothing, Nothing)
+                If Not SerialPort.IsOpen Then Exit Sub
 
             End If
 
@@ -269,7 +271,7 @@ Partial Public Class Form1
 
                     SerialPortTransmission(ChaineOctet)
 
-                Catch ex As FormatException
+                Catch ex As Exception
                     ChaineData = ""
                     TypeMessage = "Error ! "
                     DataColor = Color.White
@@ -302,7 +304,7 @@ Partial Public Class Form1
 
                     SerialPortTransmission(ChaineOctet)
 
-                Catch ex As FormatException
+                Catch ex As Exception
                     ChaineData = ""
                     TypeMessage = "Error ! "
                     DataColor = Color.White
@@ -337,7 +339,7 @@ Partial Public Class Form1
 
                     SerialPortTransmission(ChaineOctet)
 
-                Catch ex As FormatException
+                Catch ex As Exception
                     ChaineData = ""
                     TypeMessage = "Error ! "
                     DataColor = Color.White
@@ -360,7 +362,7 @@ Partial Public Class Form1
 
                     SerialPortTransmission(ChaineOctet)
 
-                Catch ex As FormatException
+                Catch ex As Exception
                     ChaineData = ""
                     TypeMessage = "Error ! "
                     DataColor = Color.White
@@ -382,7 +384,7 @@ Partial Public Class Form1
                     TypeMessage = "Data sent : "
                     DataColor = Color.LimeGreen
                     AfficheData()
-                Catch ex As FormatException
+                Catch ex As Exception
                     ChaineData = ""
                     TypeMessage = "Error ! "
                     DataColor = Color.White
@@ -957,7 +959,7 @@ Partial Public Class Form1
 
             If Not SerialPort.IsOpen Then ButtonOpen_Click(Nothing, Nothing)
 
-            SerialPortTransmission(HexToByte(ChaineHex))
+            If SerialPort.IsOpen Then SerialPortTransmission(HexToByte(ChaineHex))
 
         Else
 

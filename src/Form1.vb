@@ -218,7 +218,7 @@ Partial Public Class Form1
         If SaveFileDialog.ShowDialog() = DialogResult.OK Then
 
             ' The block that ChargeSession reads back: one item a line, the keys in the order it
-            ' reads them. It starts on a new line, so it never starts the text.
+            ' reads them. It starts on a new line, after the log.
             RichTextBoxCommunications.AppendText(RetourLigne & "<configuration>" & RetourLigne & _
                 "Port=" & ToolStripComboBoxPort.Text & RetourLigne & _
                 "BaudRate=" & ToolStripComboBoxBauds.Text & RetourLigne & _

@@ -28,6 +28,10 @@ Public Class SendReceiveTests
     <InlineData("Dec", "256", "decimal")>
     <InlineData("Bin", "0101", "binary")>
     <InlineData("Oct", "8", "octal")>
+    <InlineData("Bin", "0100000A", "binary")>
+    <InlineData("Oct", "101  102", "octal")>
+    <InlineData("Dec", "65  66", "decimal")>
+    <InlineData("Dec", "65536000000000000000000", "decimal")>
     Public Sub ABadEntryIsLoggedAndNotSent(format As String, typed As String, name As String)
         Using ui As New Ui()
             DirectCast(ui.Form.GroupBoxDataFormatTX.Controls("RadioButton" & format & "TX"), RadioButton).Checked = True
@@ -117,6 +121,34 @@ Public Class SendReceiveTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("Ascii")>
+    <InlineData("Hex")>
+    Public Sub ASendThatCannotGoOutIsLoggedAsAnError(format As String)
+        Using ui As New Ui()
+            DirectCast(ui.Form.GroupBoxDataFormatTX.Controls("RadioButton" & format & "TX"), RadioButton).Checked = True
+            ui.Form.TextBoxSend.Text = "41"
+            ui.Form.ToolStripComboBoxPort.Text = "/dev/ttyACM9"
+            ui.Form.ButtonSend.PerformClick()
+            ui.Form.ButtonCR.PerformClick()
+            Assert.Equal(2, ui.Messages.Where(Function(message) message.StartsWith("Cannot open Serial Port")).Count())
+            Assert.DoesNotContain("Data sent", ui.Log)
+
+            ' The device holds the line with XOFF, so the write times out.
+            ui.Form.ToolStripComboBoxPort.Text = "/dev/ttyACM0"
+            ui.Form.ToolStripComboBoxHandshake.Text = "XOnXOff"
+            ui.Form.ButtonOpen.PerformClick()
+            Device.Write(New Byte() {&H13})
+            Ui.Pump(100)
+            Try
+                ui.Form.ButtonSend.PerformClick()
+                Assert.EndsWith("Error ! " & vbLf, ui.Log)
+            Finally
+                Device.Write(New Byte() {&H11})
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ControlCharacterButtonsNeedADetectedPort()
         Using ui As New Ui()
@@ -140,7 +172,7 @@ Public Class SendReceiveTests
             DirectCast(ui.Form.GroupBoxDataFormatRX.Controls("RadioButton" & format & "RX"), RadioButton).Checked = True
             Device.Write(New Byte() {&H41, &H42})
             ui.WaitForPort(2)
-            ui.Invoke("SerialPort_DataReceived_1", ui.Form.SerialPort, Nothing)
+            ui.RaiseFromPort("SerialPort_DataReceived_1", Nothing)
             Assert.EndsWith("Data received : " & shown & vbLf, ui.Log)
             Assert.True(Ui.IsOn(ui.Form.PictureBoxRXD))
             Ui.Pump(300)
@@ -155,7 +187,7 @@ Public Class SendReceiveTests
             Assert.Equal({"Serial Port must be opened before to use this function"}, ui.Messages)
 
             ui.Form.ButtonOpen.PerformClick()
-            Dim pinChanged = Sub(change As SerialPinChange) ui.Invoke("SerialPort_PinChanged", ui.Form.SerialPort,
+            Dim pinChanged = Sub(change As SerialPinChange) ui.RaiseFromPort("SerialPort_PinChanged",
                 Activator.CreateInstance(GetType(SerialPinChangedEventArgs), BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Object() {change}, Nothing))
             pinChanged(SerialPinChange.DsrChanged)
             Assert.Contains("Signal received : DSR ON " & vbLf & "Signal received : CTS ON " & vbLf & "Signal received : CD ON ", ui.Log)

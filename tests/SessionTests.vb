@@ -78,6 +78,18 @@ Public Class SessionTests
                 form.OuvrirToolStripButton.PerformClick()
                 Assert.Equal("38400", form.ToolStripComboBoxBauds.Text)
 
+                ' A file whose text starts with the configuration block.
+                Using box As New RichTextBox()
+                    box.LoadFile(second, RichTextBoxStreamType.RichText)
+                    box.Select(0, box.Text.LastIndexOf("<configuration>"))
+                    box.SelectedText = ""
+                    box.SaveFile(first, RichTextBoxStreamType.RichText)
+                End Using
+                form.ToolStripComboBoxBauds.Text = "9600"
+                ui.FileName = first
+                form.OuvrirToolStripButton.PerformClick()
+                Assert.Equal("38400", form.ToolStripComboBoxBauds.Text)
+
                 Using box As New RichTextBox()
                     box.Text = "a log and nothing else"
                     box.SaveFile(plain)

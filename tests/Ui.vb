@@ -75,6 +75,29 @@ Friend NotInheritable Class Ui
         Return GetType(Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, args)
     End Function
 
+    ''' <summary>
+    ''' Calls a SerialPort event handler of the form on a worker thread, as the host raises it, with
+    ''' cross-thread checks on as under a debugger, and runs the form until it returns.
+    ''' </summary>
+    Friend Sub RaiseFromPort(name As String, args As EventArgs)
+        Dim failure As Exception = Nothing
+        Dim host As New Threading.Thread(
+            Sub()
+                Try
+                    Invoke(name, Form.SerialPort, args)
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End Sub)
+        Control.CheckForIllegalCrossThreadCalls = True
+        host.Start()
+        While host.IsAlive
+            Pump(10)
+        End While
+        Control.CheckForIllegalCrossThreadCalls = False
+        If failure IsNot Nothing Then Throw failure
+    End Sub
+
     Friend Function Field(name As String) As Object
         Return GetType(Form1).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
     End Function
