@@ -299,13 +299,13 @@ Partial Public Class Form1
             End If
 
             ' The "&O" prefix makes the conversion read the word as octal.
-            Dim Valeur_Temp16 As Integer = CType("&O" + (ArrayOfWord(iWord)), Long)
+            Dim ValeurDuMot As Integer = CType("&O" + (ArrayOfWord(iWord)), Long)
             'Is the value between 0 and 255 ?
-            If Valeur_Temp16 < 0 Or Valeur_Temp16 > 255 Then
+            If ValeurDuMot < 0 Or ValeurDuMot > 255 Then
                 ChaineValide = False
                 Return Nothing
             End If
-            OctToHex &= Strings.Right("00" & Hex(Valeur_Temp16), 2)
+            OctToHex &= Strings.Right("00" & Hex(ValeurDuMot), 2)
 
         Next iWord
 
@@ -351,13 +351,13 @@ Partial Public Class Form1
                 Return Nothing
             End If
 
-            Dim Valeur_Temp16 As Integer = CType((ArrayOfWord(iWord)), Long)
+            Dim ValeurDuMot As Integer = CType((ArrayOfWord(iWord)), Long)
             'Is the value between 0 and 255 ?
-            If Valeur_Temp16 < 0 Or Valeur_Temp16 > 255 Then
+            If ValeurDuMot < 0 Or ValeurDuMot > 255 Then
                 ChaineValide = False
                 Return Nothing
             End If
-            DecToHex &= Strings.Right("00" & Hex(Valeur_Temp16), 2)
+            DecToHex &= Strings.Right("00" & Hex(ValeurDuMot), 2)
 
         Next iWord
 
@@ -698,11 +698,11 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub SerialPort_DataReceived_1(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort.DataReceived
+    Private Sub SerialPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort.DataReceived
 
         ' The port raises this event on its own thread. The handler runs again on the form's
         ' thread, which owns the pictures and the shared ChaineData, TypeMessage and DataColor.
-        If Me.InvokeRequired Then Me.Invoke(New SerialDataReceivedEventHandler(AddressOf SerialPort_DataReceived_1), sender, e) : Exit Sub
+        If Me.InvokeRequired Then Me.Invoke(New SerialDataReceivedEventHandler(AddressOf SerialPort_DataReceived), sender, e) : Exit Sub
 
         PictureBoxRXD.Image = My.Resources.PinOn
         RxdOn = True
@@ -715,10 +715,10 @@ Partial Public Class Form1
             Dim Length As Integer = Me.SerialPort.BytesToRead
             ' The upper bound is Length - 1, so the array holds Length bytes. When Length is 0 the
             ' array is empty.
-            Dim Bits As Byte() = New Byte(Length - 1) {}
+            Dim ChaineOctet As Byte() = New Byte(Length - 1) {}
 
-            Me.SerialPort.Read(Bits, 0, Length)
-            ChaineData = ByteToBin(Bits)
+            Me.SerialPort.Read(ChaineOctet, 0, Length)
+            ChaineData = ByteToBin(ChaineOctet)
             TypeMessage = "Data received : "
             DataColor = Rouge
 
@@ -727,10 +727,10 @@ Partial Public Class Form1
             Exit Sub
         ElseIf RadioButtonOctRX.Checked Then
             Dim Length As Integer = Me.SerialPort.BytesToRead
-            Dim Bits As Byte() = New Byte(Length - 1) {}
+            Dim ChaineOctet As Byte() = New Byte(Length - 1) {}
 
-            Me.SerialPort.Read(Bits, 0, Length)
-            ChaineData = ByteToOct(Bits)
+            Me.SerialPort.Read(ChaineOctet, 0, Length)
+            ChaineData = ByteToOct(ChaineOctet)
             TypeMessage = "Data received : "
             DataColor = Rouge
 
@@ -740,10 +740,10 @@ Partial Public Class Form1
 
         ElseIf RadioButtonDecRX.Checked Then
             Dim Length As Integer = Me.SerialPort.BytesToRead
-            Dim Bits As Byte() = New Byte(Length - 1) {}
+            Dim ChaineOctet As Byte() = New Byte(Length - 1) {}
 
-            Me.SerialPort.Read(Bits, 0, Length)
-            ChaineData = ByteToDec(Bits)
+            Me.SerialPort.Read(ChaineOctet, 0, Length)
+            ChaineData = ByteToDec(ChaineOctet)
             TypeMessage = "Data received : "
             DataColor = Rouge
 
@@ -754,10 +754,10 @@ Partial Public Class Form1
         ElseIf RadioButtonHexRX.Checked Then
 
             Dim Length As Integer = Me.SerialPort.BytesToRead
-            Dim Bits As Byte() = New Byte(Length - 1) {}
+            Dim ChaineOctet As Byte() = New Byte(Length - 1) {}
 
-            Me.SerialPort.Read(Bits, 0, Length)
-            ChaineData = ByteToHex(Bits)
+            Me.SerialPort.Read(ChaineOctet, 0, Length)
+            ChaineData = ByteToHex(ChaineOctet)
             TypeMessage = "Data received : "
             DataColor = Rouge
 

@@ -247,7 +247,7 @@ Partial Public Class Form1
                     ' Non-hex input goes to hex text first, then to bytes. ChaineValide is checked
                     ' after each step so a bad stage logs its own message and nothing is written
                     ' to the port.
-                    Dim HexOct As String = BinToHex(TextBoxSend.Text)
+                    Dim ChaineHex As String = BinToHex(TextBoxSend.Text)
 
                     If Not ChaineValide Then
                         ChaineData = ""
@@ -259,7 +259,7 @@ Partial Public Class Form1
 
                     ' HexToByte is also the final stage for binary input, so a hex-stage error can
                     ' appear after valid binary digits.
-                    Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                    Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                     If Not ChaineValide Then
                         ChaineData = ""
@@ -282,7 +282,7 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim HexOct As String = OctToHex(TextBoxSend.Text)
+                    Dim ChaineHex As String = OctToHex(TextBoxSend.Text)
 
                     If Not ChaineValide Then
                         ChaineData = ""
@@ -292,7 +292,7 @@ Partial Public Class Form1
                         Exit Sub
                     End If
 
-                    Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                    Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                     If Not ChaineValide Then
                         ChaineData = ""
@@ -315,7 +315,7 @@ Partial Public Class Form1
 
                 Try
 
-                    Dim HexDec As String = DecToHex(TextBoxSend.Text)
+                    Dim ChaineHex As String = DecToHex(TextBoxSend.Text)
 
                     If Not ChaineValide Then
                         ChaineData = ""
@@ -327,7 +327,7 @@ Partial Public Class Form1
 
                     ' Decimal values go through the same hex stage, for example "255" becomes "FF"
                     ' and then byte 255.
-                    Dim ChaineOctet As Byte() = HexToByte(HexDec)
+                    Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                     If Not ChaineValide Then
                         ChaineData = ""
@@ -409,7 +409,7 @@ Partial Public Class Form1
 
     Private Sub RadioButtonBinTX_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButtonBinTX.CheckedChanged
 
-        Dim HexOct As String = ""
+        Dim ChaineHex As String = ""
 
         ' CheckedChanged fires for the button being cleared as well as the one being set. This
         ' guard makes only the newly selected format convert and log.
@@ -419,9 +419,9 @@ Partial Public Class Form1
             ' the conversion. It is overwritten only after the text has been rewritten.
             If DataFormatTX = "Oct" Then
 
-                HexOct = OctToHex(TextBoxSend.Text)
+                ChaineHex = OctToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 ' Each source goes through hex text and bytes before reformatting. For example,
                 ' hex "00 0F FF" is bytes 0, 15 and 255, giving binary "00000000 00001111
@@ -430,9 +430,9 @@ Partial Public Class Form1
 
             ElseIf DataFormatTX = "Dec" Then
 
-                HexOct = DecToHex(TextBoxSend.Text)
+                ChaineHex = DecToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToBin(ChaineOctet)
 
@@ -474,23 +474,23 @@ Partial Public Class Form1
 
     Private Sub RadioButtonOctTX_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButtonOctTX.CheckedChanged
 
-        Dim HexOct As String = ""
+        Dim ChaineHex As String = ""
 
         If RadioButtonOctTX.Checked Then
 
             If DataFormatTX = "Bin" Then
 
-                HexOct = BinToHex(TextBoxSend.Text)
+                ChaineHex = BinToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToOct(ChaineOctet)
 
             ElseIf DataFormatTX = "Dec" Then
 
-                HexOct = DecToHex(TextBoxSend.Text)
+                ChaineHex = DecToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToOct(ChaineOctet)
 
@@ -527,23 +527,23 @@ Partial Public Class Form1
 
     Private Sub RadioButtonDecTX_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButtonDecTX.CheckedChanged
 
-        Dim HexOct As String = ""
+        Dim ChaineHex As String = ""
 
         If RadioButtonDecTX.Checked Then
 
             If DataFormatTX = "Bin" Then
 
-                HexOct = BinToHex(TextBoxSend.Text)
+                ChaineHex = BinToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToDec(ChaineOctet)
 
             ElseIf DataFormatTX = "Oct" Then
 
-                HexOct = OctToHex(TextBoxSend.Text)
+                ChaineHex = OctToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToDec(ChaineOctet)
 
@@ -581,31 +581,31 @@ Partial Public Class Form1
 
     Private Sub RadioButtonHexTX_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButtonHexTX.CheckedChanged
 
-        Dim HexOct As String = ""
+        Dim ChaineHex As String = ""
 
         If RadioButtonHexTX.Checked Then
 
             If DataFormatTX = "Bin" Then
 
-                HexOct = BinToHex(TextBoxSend.Text)
+                ChaineHex = BinToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToHex(ChaineOctet)
 
             ElseIf DataFormatTX = "Oct" Then
 
-                HexOct = OctToHex(TextBoxSend.Text)
+                ChaineHex = OctToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToHex(ChaineOctet)
 
             ElseIf DataFormatTX = "Dec" Then
 
-                HexOct = DecToHex(TextBoxSend.Text)
+                ChaineHex = DecToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ByteToHex(ChaineOctet)
 
@@ -636,15 +636,15 @@ Partial Public Class Form1
 
     Private Sub RadioButtonAsciiTX_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButtonAsciiTX.CheckedChanged
 
-        Dim HexOct As String = ""
+        Dim ChaineHex As String = ""
 
         If RadioButtonAsciiTX.Checked Then
 
             If DataFormatTX = "Bin" Then
 
-                HexOct = BinToHex(TextBoxSend.Text)
+                ChaineHex = BinToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 ' Bytes are turned back into characters for the ASCII view, so a byte such as 0 or
                 ' 13 becomes a control character in the box.
@@ -652,17 +652,17 @@ Partial Public Class Form1
 
             ElseIf DataFormatTX = "Oct" Then
 
-                HexOct = OctToHex(TextBoxSend.Text)
+                ChaineHex = OctToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ChaineHexToAscii(ChaineOctet)
 
             ElseIf DataFormatTX = "Dec" Then
 
-                HexOct = DecToHex(TextBoxSend.Text)
+                ChaineHex = DecToHex(TextBoxSend.Text)
 
-                Dim ChaineOctet As Byte() = HexToByte(HexOct)
+                Dim ChaineOctet As Byte() = HexToByte(ChaineHex)
 
                 TextBoxSend.Text = ChaineHexToAscii(ChaineOctet)
 

@@ -181,10 +181,10 @@ Partial Class Form1
         Me.TimerBackup = New System.Windows.Forms.Timer(Me.components)
         Me.ColumnCtrl = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ColumnBin = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ColumnOct = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ColumnDec = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ColumnHexa = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ColumnAscii = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ToolStrip1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.GroupBoxOptions.SuspendLayout()
@@ -549,7 +549,7 @@ Partial Class Form1
         Me.DataGridViewAsciiTable.AllowUserToDeleteRows = False
         Me.DataGridViewAsciiTable.AllowUserToOrderColumns = True
         Me.DataGridViewAsciiTable.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridViewAsciiTable.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColumnCtrl, Me.ColumnBin, Me.Column1, Me.ColumnDec, Me.ColumnHexa, Me.Column2})
+        Me.DataGridViewAsciiTable.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColumnCtrl, Me.ColumnBin, Me.ColumnOct, Me.ColumnDec, Me.ColumnHexa, Me.ColumnAscii})
         Me.DataGridViewAsciiTable.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewAsciiTable.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
         Me.DataGridViewAsciiTable.Location = New System.Drawing.Point(3, 3)
@@ -1866,12 +1866,12 @@ Partial Class Form1
         Me.ColumnBin.ReadOnly = True
         Me.ColumnBin.Width = 70
         '
-        'Column1
+        'ColumnOct
         '
-        Me.Column1.HeaderText = "Oct"
-        Me.Column1.Name = "Column1"
-        Me.Column1.ReadOnly = True
-        Me.Column1.Width = 40
+        Me.ColumnOct.HeaderText = "Oct"
+        Me.ColumnOct.Name = "ColumnOct"
+        Me.ColumnOct.ReadOnly = True
+        Me.ColumnOct.Width = 40
         '
         'ColumnDec
         '
@@ -1887,12 +1887,12 @@ Partial Class Form1
         Me.ColumnHexa.ReadOnly = True
         Me.ColumnHexa.Width = 40
         '
-        'Column2
+        'ColumnAscii
         '
-        Me.Column2.HeaderText = "Ascii"
-        Me.Column2.Name = "Column2"
-        Me.Column2.ReadOnly = True
-        Me.Column2.Width = 60
+        Me.ColumnAscii.HeaderText = "Ascii"
+        Me.ColumnAscii.Name = "ColumnAscii"
+        Me.ColumnAscii.ReadOnly = True
+        Me.ColumnAscii.Width = 60
         '
         'Form1
         '

@@ -36,10 +36,10 @@ Partial Public Class Form1
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents ColumnCtrl As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColumnBin As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnOct As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColumnDec As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColumnHexa As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnAscii As System.Windows.Forms.DataGridViewTextBoxColumn
 
     ''' <summary>
     ''' Dim at class level makes these fields Private to Form1, though every partial file of the

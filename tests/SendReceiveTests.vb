@@ -172,7 +172,7 @@ Public Class SendReceiveTests
             DirectCast(ui.Form.GroupBoxDataFormatRX.Controls("RadioButton" & format & "RX"), RadioButton).Checked = True
             Device.Write(New Byte() {&H41, &H42})
             ui.WaitForPort(2)
-            ui.RaiseFromPort("SerialPort_DataReceived_1", Nothing)
+            ui.RaiseFromPort("SerialPort_DataReceived", Nothing)
             Assert.EndsWith("Data received : " & shown & vbLf, ui.Log)
             Assert.True(Ui.IsOn(ui.Form.PictureBoxRXD))
             Ui.Pump(300)
@@ -222,7 +222,7 @@ Public Class SendReceiveTests
             ui.Form.ButtonSend.PerformClick()
             Device.Write(New Byte() {&H41, &H42})
             ui.WaitForPort(2)
-            ui.Invoke("SerialPort_DataReceived_1", ui.Form.SerialPort, Nothing)
+            ui.Invoke("SerialPort_DataReceived", ui.Form.SerialPort, Nothing)
             Assert.EndsWith("RTS ON " & vbLf & "31 32 AB", ui.Log)
 
             ui.Form.CheckBoxAffichage.Checked = False

@@ -26,7 +26,7 @@ Public Class SessionTests
                 form.SerialPort.DiscardInBuffer()
                 Device.Write(New Byte() {&H41})
                 ui.WaitForPort(1)
-                ui.Invoke("SerialPort_DataReceived_1", form.SerialPort, Nothing)
+                ui.Invoke("SerialPort_DataReceived", form.SerialPort, Nothing)
                 form.TextBoxDelay.Text = "5"
                 ' Leaving the notes spoils the tags that would end the saved block early.
                 form.TextBoxNotes.Text = "first line" & vbCrLf & "second </notes> line"
