@@ -281,17 +281,9 @@ Partial Public Class Form1
     Private Sub ChargeSession()
 
         Dim ChaineConfig As String = "" ' Mots clés de la configuration effacés par la fonction String "Entre".
-        Dim ChaineNotes As String = "" ' Mots clés des notes effacés par la fonction String "Entre".
 
         ' Dimension DataUserButton sert à Split les données dans le button contenu dans le fichier. Structure : (Data) "(Signal Type) "(Delay) "(Repeat) "(interval)
         Dim DataUserButton As String
-        ' These fields follow the order written by ChaineTableauCommandes: caption, data, signal,
-        ' delay, repeat, interval.
-        Dim DataUserButtonData As String
-        Dim DataUserButtonSignal As String
-        Dim DataUserButtonDelay As String
-        Dim DataUserButtonRepeat As String
-        Dim DataUserButtonInterval As String
 
         ' Enlève à partir de la fin du fichier jusqu'au premier mot clé <configuration>
         ' Garde toutes ces informations concernant la configuration de l'utilisateur

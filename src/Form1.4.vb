@@ -151,7 +151,7 @@ Partial Public Class Form1
         ChaineBinaire = Trim(ChaineBinaire)
 
         'Building an array. If a space is found in the string, it is the separator     
-        Dim ArrayOfWord() As String = ChaineBinaire.Split(CType(" ", Char()))
+        Dim ArrayOfWord() As String = ChaineBinaire.Split(" "c)
 
         'Parcour du tableau
         For iWord As Integer = 0 To ArrayOfWord.Count - 1
@@ -278,7 +278,7 @@ Partial Public Class Form1
         ChaineOctal = Trim(ChaineOctal)
 
         'Building an array. If a space is found in the string, it is the separator 
-        Dim ArrayOfWord() As String = ChaineOctal.Split(CType(" ", Char()))
+        Dim ArrayOfWord() As String = ChaineOctal.Split(" "c)
 
         'Parcour du tableau
         For iWord As Integer = 0 To ArrayOfWord.Count - 1
@@ -299,7 +299,7 @@ Partial Public Class Form1
             End If
 
             ' The "&O" prefix makes the conversion read the word as octal.
-            Dim ValeurDuMot As Integer = CType("&O" + (ArrayOfWord(iWord)), Long)
+            Dim ValeurDuMot As Integer = CType("&O" + ArrayOfWord(iWord), Integer)
             'Is the value between 0 and 255 ?
             If ValeurDuMot < 0 Or ValeurDuMot > 255 Then
                 ChaineValide = False
@@ -331,7 +331,7 @@ Partial Public Class Form1
         ChaineDecimal = Trim(ChaineDecimal)
 
         'Building an array. If a space is found in the string, it is the separator 
-        Dim ArrayOfWord() As String = ChaineDecimal.Split(CType(" ", Char()))
+        Dim ArrayOfWord() As String = ChaineDecimal.Split(" "c)
 
         'Parcour du tableau
         For iWord As Integer = 0 To ArrayOfWord.Count - 1
@@ -351,7 +351,7 @@ Partial Public Class Form1
                 Return Nothing
             End If
 
-            Dim ValeurDuMot As Integer = CType((ArrayOfWord(iWord)), Long)
+            Dim ValeurDuMot As Integer = CType(ArrayOfWord(iWord), Integer)
             'Is the value between 0 and 255 ?
             If ValeurDuMot < 0 Or ValeurDuMot > 255 Then
                 ChaineValide = False
@@ -444,7 +444,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function HexToAscii(ByVal ChaineHex As String) As String
 
-        If (Val("&h" + ChaineHex) > 31 And Val("&h" + ChaineHex) < 128 And CType(Val("&h" + ChaineHex), Long)) Or
+        If (Val("&h" + ChaineHex) > 31 And Val("&h" + ChaineHex) < 128) Or
             (Val("&h" + ChaineHex) = 13) Or
             (Val("&h" + ChaineHex) = 10) Then Return Chr(CType(Val("&h" + ChaineHex), Integer))
         Return "."
@@ -559,7 +559,7 @@ Partial Public Class Form1
 
             ' The label is written in DataColor, and the data in white followed by a new line.
             RichTextBoxCommunications.SelectionColor = Color.White
-            RichTextBoxCommunications.AppendText("" & ChaineData & "" & Environment.NewLine & "")
+            RichTextBoxCommunications.AppendText(ChaineData & Environment.NewLine)
 
         Else
 

@@ -94,7 +94,7 @@ Partial Public Class Form1
     Private Sub TextBoxSend_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSend.Leave
 
         Dim Chaine As String
-        Dim i, l As Int32
+        Dim i As Int32
 
         ' Empty text leaves FormatOriginal and ChaineSendHex as they were.
         If TextBoxSend.Text = "" Then
@@ -160,7 +160,7 @@ Partial Public Class Form1
                 ChaineValide = False
             End If
 
-            For i = 1 To Len(Chaine) Step 1
+            For i = 1 To Len(Chaine)
 
                 ' Only the ASCII codes for 0-9 (48-57), A-F (65-70) and a-f (97-102) are accepted.
                 If (Asc(Mid(Chaine, i, 1)) < 48 Or Asc(Mid(Chaine, i, 1)) > 57) _
